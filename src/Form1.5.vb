@@ -1,0 +1,209 @@
+Imports System.Speech.Synthesis
+Imports System.Speech.Recognition
+Imports System.IO
+Imports Infralution.Licensing
+Imports System.Windows.Forms
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub cmdBrowse_AddFromFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowse_AddFromFile.Click
+        ToolStripStatusLabel2.Text = ""
+        OpenFileDialog4.DefaultExt = "doc"
+        OpenFileDialog4.FileName = ""
+        OpenFileDialog4.Filter = "Word 97-2003 docs (*.doc)|*.doc|Word 2007 docs (*.docx)|*.docx|Text files (*.txt)|*.txt"
+        OpenFileDialog4.ShowDialog()
+
+        ' FileName is reset first, so a cancelled dialog leaves the textbox unchanged.
+        If OpenFileDialog4.FileName <> "" Then
+            txtFilename_AddFromFile.Text = OpenFileDialog4.FileName
+        End If
+    End Sub
+
+    Private Sub cmdExit_AddFromFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit_AddFromFile.Click
+        Dim intResponse As Integer = MsgBox("Are You Sure?" & vbCrLf & vbCrLf & "Any unsaved information will be lost", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Close Application")
+
+        If intResponse = MsgBoxResult.Yes Then
+            Application.Exit()
+        End If
+    End Sub
+
+#Region "Streaming Transcription"
+
+    Private Sub RecoContext_Adaptation(ByVal StreamNumber As Long, ByVal StreamPosition As Object)
+        ToolStripStatusLabel2.Text = "Operation complete...adaptation data added"
+
+
+    End Sub
+    Private Const BWF_TYPE As String = "bext"
+    Private Const WAV_TYPE As String = "fmt "
+    
+
+#Region "Load Types Of Files"
+
+    Private Function GetTextFromWordFile(ByVal p_Filename As String) As String
+
+        Dim objWordfile As Object
+
+        ToolStripStatusLabel2.Text = "Loading words from Word document..."
+        ' Word runs hidden and is quit after the whole document's text is selected and read.
+        objWordfile = CreateObject("Word.Application", "")
+        objWordfile.Visible = False
+        objWordfile.Documents.Open(FileName:=p_Filename)
+        objWordfile.Selection.WholeStory()
+        Dim tmpWord As String = objWordfile.Selection.Range.Text
+
+        objWordfile.Quit()
+        objWordfile = Nothing
+
+
+        Return tmpWord
+
+    End Function
+
+    Private Function GetTextFromTextFile(ByVal p_Filename As String) As String
+
+       
+        ToolStripStatusLabel2.Text = "Loading words from Text file..."
+
+        Dim WshShell = CreateObject("WScript.Shell")
+
+        Dim fsT = CreateObject("Scripting.FileSystemObject")
+
+        ' A missing file shows a message and returns "".
+        If Not fsT.FileExists(p_Filename) Then
+            MsgBox(("The specified filename: " + ( vbCrLf + ( p_Filename + ( vbCrLf + "can't be found..." + (vbCrLf + (vbCrLf + "Please try again...")))))), MsgBoxStyle.Critical, "File Not Found")
+            Return ""
+        End If
+
+        ' Mode 1 opens the file for reading.
+        Dim objReader = fsT.OpenTextFile(p_Filename, 1)
+
+        Dim strLine As String
+        Dim strTotal As String
+
+        ' Every line gets vbCrLf appended, so the result ends with a line break. An empty file
+        ' returns Nothing, not "".
+        While objReader.AtEndOfStream = False
+            strLine = objReader.ReadLine()
+            strTotal += strLine
+            strTotal += vbCrLf
+
+        End While
+
+        objReader.Close()
+
+        Return strTotal
+
+    End Function
+
+
+#End Region
+
+    Private Sub cmdStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdStop.Click
+
+        sr.RecognizeAsyncCancel()
+    End Sub
+
+    Private Sub cmdCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCopy.Click
+        If txtTranscription.Text = "" Then
+            Exit Sub
+        End If
+
+        ' Copy takes only the current selection.
+        txtTranscription.Copy()
+    End Sub
+
+    Private Sub cmdClear_Transcription_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdClear_Transcription.Click
+        txtTranscription.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Reads the first chunk after the RIFF header and fills the header fields below from the fmt
+    ''' chunk data. If the first chunk is neither bext nor fmt, it returns without changing them.
+    ''' </summary>
+    Private Sub GetWaveHeaderInfo(ByVal p_Filename As String)
+
+        Dim Riff(3) As Byte
+        Dim FileSize(3) As Byte
+        Dim FmtSize(1) As Byte
+        Dim NumChannels(1) As Byte
+        Dim SampleRate(3) As Byte
+        Dim ByteRate(3) As Byte
+        Dim BlockAlign(1) As Byte
+        Dim BitsPerSample(1) As Byte
+
+        Try
+
+            Dim fifFile As New System.IO.FileInfo(p_Filename)
+            Dim filFile As System.IO.FileStream = fifFile.OpenRead
+            Dim intBextSize As Integer
+            Dim lngFmt_Point As Integer
+            Dim intFmtSize As Integer
+            Dim intByteRate As Long
+            Dim intBlockAlign As Integer
+
+            ' Offset 12 is just past the 12-byte RIFF/WAVE header, where the first chunk id
+            ' starts.
+            filFile.Position = 12
+            filFile.Read(Riff, 0, 4)
+            g_strFileType = Chr(Riff(0)) & Chr(Riff(1)) & Chr(Riff(2)) & Chr(Riff(3))
+
+            filFile.Position = 16
+            filFile.Read(FileSize, 0, 4)
+            intBextSize = BitConverter.ToInt16(FileSize, 0)
+
+            If (g_strFileType = BWF_TYPE) Then
+                ' After reading the size, Position is 20. Skipping the bext data (size + 20) and
+                ' the fmt chunk's id and size (8) lands on the fmt data, e.g. 602 + 20 + 8 = 630.
+                lngFmt_Point = intBextSize + filFile.Position + 8
+            ElseIf (g_strFileType = WAV_TYPE) Then
+                ' For a plain wave file the fmt chunk is first, so its data starts right after its
+                ' size field at offset 20.
+                lngFmt_Point = filFile.Position
+            Else
+                filFile.Close()
+                Exit Sub
+            End If
+
+            ' These reads are sequential and must stay in fmt field order: two bytes, channels,
+            ' sample rate, byte rate, block align, bits per sample.
+            filFile.Position = lngFmt_Point
+            filFile.Read(FmtSize, 0, 2)
+            intFmtSize = BitConverter.ToInt16(FmtSize, 0)
+
+            filFile.Read(NumChannels, 0, 2)
+            g_intNumberOfChannels = BitConverter.ToInt16(NumChannels, 0)
+
+            filFile.Read(SampleRate, 0, 4)
+            g_lngSamplingRate = BitConverter.ToInt32(SampleRate, 0)
+
+            filFile.Read(ByteRate, 0, 4)
+            intByteRate = BitConverter.ToInt32(ByteRate, 0)
+
+            filFile.Read(BlockAlign, 0, 2)
+            intBlockAlign = BitConverter.ToInt16(BlockAlign, 0)
+
+            filFile.Read(BitsPerSample, 0, 2)
+            g_intBitsPerSample = BitConverter.ToInt16(BitsPerSample, 0)
+
+            filFile.Close()
+
+        Catch ex As Exception
+
+            MsgBox("There was an error reading the header information..." + vbCrLf + _
+                    vbCrLf + ex.Message + vbCrLf + vbCrLf + "...transcription terminating", _
+                  MsgBoxStyle.Critical, "Transcription Error")
+
+        End Try
+
+
+    End Sub
+#End Region
+
+  
+    Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
+
+    End Sub
+
+End Class
