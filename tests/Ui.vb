@@ -32,6 +32,29 @@ Friend Module Ui
         Return form
     End Function
 
+    ' Clicks a button of Form1 as a user does, on its own tab.
+    Sub Click(ByVal button As Button)
+        Dim page As Control = button.Parent
+        Do Until TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
+        button.PerformClick()
+    End Sub
+
+    ' Clicks the button and answers the windows it opens, as Answering does.
+    Function Click(ByVal button As Button, ParamArray steps() As Action(Of Form)) As List(Of String)
+        Return Answering(Sub() Click(button), steps)
+    End Function
+
+    ' Types a path into a file dialog's file name box and accepts it.
+    Function ChooseFile(ByVal path As String) As Action(Of Form)
+        Return Sub(dialog)
+                   FindAll(Of ComboBox)(dialog).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                   FindAll(Of Button)(dialog).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
     Function Press(ByVal text As String) As Action(Of Form)
         Return Sub(dialog) FindAll(Of Button)(dialog).First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
     End Function
