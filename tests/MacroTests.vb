@@ -33,26 +33,24 @@ Public Class MacroTests
             .Concat(steps).Concat({"</command>", "</speechMacros>"}).ToArray()
     End Function
 
-    Private Shared Sub SaveTextMacro(ByVal form As Form1, ByVal phrase As String, ByVal text As String, ParamArray steps() As Action(Of Form))
+    Private Shared Function SaveTextMacro(ByVal form As Form1, ByVal phrase As String, ByVal text As String, ParamArray steps() As Action(Of Form)) As List(Of String)
         form.txtWhenISay.Text = phrase
         form.txtInsertThisText.Text = text
-        Click(form.cmdSave, steps)
-    End Sub
+        Return Click(form.cmdSave, steps)
+    End Function
 
     <Fact>
     Public Sub LoadListsTheContextsAndUsesTheSpeechMacrosFolder()
-        Dim form As Form1 = Nothing
         Directory.CreateDirectory(MacroFolder)
 
-        Dim captions As List(Of String) = Answering(Sub() form = OpenForm1())
+        Dim form As Form1 = OpenForm1()
 
-        Assert.Empty(captions)
         Dim contexts As String() = {GLOBAL_CONTEXT, "Excel.exe", "Firefox.exe", "iexplore.exe", "Winmail.exe", "Notepad.exe", "Outlook.exe", "Winword.exe"}
         Assert.Equal(contexts, form.cboContext_TextMacros.Items.Cast(Of String)())
         Assert.Equal(contexts, form.cboContext_CommandMacros.Items.Cast(Of String)())
         Assert.Equal(GLOBAL_CONTEXT, form.cboContext_TextMacros.Text)
         Assert.Equal(GLOBAL_CONTEXT, form.cboContext_CommandMacros.Text)
-        SaveTextMacro(form, "load check", "x")
+        SaveTextMacro(form, "load check", "x", Press("OK"))
         Assert.True(File.Exists(MacroFile("load check")))
         form.Close()
     End Sub
@@ -62,13 +60,13 @@ Public Class MacroTests
         Dim fallback As String = Path.Combine(Documents, "MacroBuilder")
         If Directory.Exists(MacroFolder) Then Directory.Delete(MacroFolder, True)
         If Directory.Exists(fallback) Then Directory.Delete(fallback, True)
-        Dim form As Form1 = Nothing
+        Dim form As New Form1()
 
-        Dim captions As List(Of String) = Answering(Sub() form = OpenForm1(), Press("OK"))
+        Dim captions As List(Of String) = Answering(Sub() form.Show(), Press("OK"))
 
         Assert.Equal({"Can't Find Speech Macros Directory"}, captions)
         Assert.True(Directory.Exists(fallback))
-        SaveTextMacro(form, "fallback", "x")
+        SaveTextMacro(form, "fallback", "x", Press("OK"))
         Assert.True(File.Exists(Path.Combine(fallback, "fallback.WSRMac")))
         form.Close()
     End Sub
@@ -114,11 +112,11 @@ Public Class MacroTests
         Assert.Equal({"Missing Command Text"}, Click(form.cmdSave, Press("OK")))
         Assert.False(File.Exists(MacroFile("")))
 
-        Assert.Equal({"Missing Command Text"}, Answering(Sub() SaveTextMacro(form, "blank macro", ""), Press("No")))
+        Assert.Equal({"Missing Command Text"}, SaveTextMacro(form, "blank macro", "", Press("No")))
         Assert.False(File.Exists(MacroFile("blank macro")))
         Assert.Equal("blank macro", form.txtWhenISay.Text)
 
-        Answering(Sub() SaveTextMacro(form, "blank macro", ""), Press("Yes"), Press("OK"))
+        SaveTextMacro(form, "blank macro", "", Press("Yes"), Press("OK"))
         Assert.Equal(Expected(GlobalCondition, "blank macro"), MacroBody(MacroFile("blank macro"), "Text"))
         form.Close()
     End Sub
@@ -128,14 +126,14 @@ Public Class MacroTests
         Dim form As Form1 = OpenWithMacroFolder()
         File.WriteAllText(MacroFile("existing"), "kept")
 
-        Dim captions As List(Of String) = Answering(Sub() SaveTextMacro(form, "existing", "new"), Press("No"), Press("OK"))
+        Dim captions As List(Of String) = SaveTextMacro(form, "existing", "new", Press("No"), Press("OK"))
 
         Assert.Equal("File Exists!", captions(0))
         Assert.Equal(2, captions.Count)
         Assert.Equal("kept", File.ReadAllText(MacroFile("existing")))
         Assert.Equal("existing", form.txtWhenISay.Text)
 
-        Answering(Sub() SaveTextMacro(form, "existing", "new"), Press("Yes"), Press("OK"))
+        SaveTextMacro(form, "existing", "new", Press("Yes"), Press("OK"))
         Assert.Equal(Expected(GlobalCondition, "existing", "<sendKeys>new</sendKeys>"), MacroBody(MacroFile("existing"), "Text"))
         form.Close()
     End Sub

@@ -1,8 +1,11 @@
 ' Drives Form1 the way a user does and answers the modal windows that it opens.
+Imports Xunit
+
 Friend Module Ui
 
     ' Runs the action and answers each modal window that comes to the top, one step a window, in
-    ' order. Returns the captions of the windows answered.
+    ' order. Returns the captions of the windows answered; a window beyond the steps is closed and
+    ' fails the test.
     Function Answering(ByVal action As Action, ParamArray steps() As Action(Of Form)) As List(Of String)
         Dim captions As New List(Of String)
         Dim answered As Form = Nothing
@@ -21,6 +24,7 @@ Friend Module Ui
         Finally
             timer.Dispose()
         End Try
+        Assert.True(captions.Count <= steps.Length, "Unexpected window: " & String.Join(", ", captions.Skip(steps.Length)))
         Return captions
     End Function
 
@@ -32,19 +36,14 @@ Friend Module Ui
         Return form
     End Function
 
-    ' Clicks a button of Form1 as a user does, on its own tab.
-    Sub Click(ByVal button As Button)
+    ' Clicks a button of Form1 as a user does, on its own tab, and answers the windows it opens.
+    Function Click(ByVal button As Button, ParamArray steps() As Action(Of Form)) As List(Of String)
         Dim page As Control = button.Parent
         Do Until TypeOf page Is TabPage
             page = page.Parent
         Loop
         DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
-        button.PerformClick()
-    End Sub
-
-    ' Clicks the button and answers the windows it opens, as Answering does.
-    Function Click(ByVal button As Button, ParamArray steps() As Action(Of Form)) As List(Of String)
-        Return Answering(Sub() Click(button), steps)
+        Return Answering(Sub() button.PerformClick(), steps)
     End Function
 
     ' Types a path into a file dialog's file name box and accepts it.
