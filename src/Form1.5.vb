@@ -20,6 +20,27 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub cmdBegin_AddFromFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBegin_AddFromFile.Click
+        Dim strText As String
+
+        Select Case LCase(Path.GetExtension(txtFilename_AddFromFile.Text))
+            Case ".txt"
+                strText = GetTextFromTextFile(txtFilename_AddFromFile.Text)
+            Case ".doc", ".docx"
+                strText = GetTextFromWordFile(txtFilename_AddFromFile.Text)
+            Case Else
+                Exit Sub
+        End Select
+
+        ' GetTextFromTextFile has already told the user when the file can't be found.
+        If strText = "" Then
+            Exit Sub
+        End If
+
+        RecoContext = New SpeechLib.SpSharedRecoContext
+        RecoContext.SetAdaptationData(strText)
+    End Sub
+
     Private Sub cmdExit_AddFromFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit_AddFromFile.Click
         Dim intResponse As Integer = MsgBox("Are You Sure?" & vbCrLf & vbCrLf & "Any unsaved information will be lost", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Close Application")
 
@@ -30,7 +51,7 @@ Partial Public Class Form1
 
 #Region "Streaming Transcription"
 
-    Private Sub RecoContext_Adaptation(ByVal StreamNumber As Long, ByVal StreamPosition As Object)
+    Private Sub RecoContext_Adaptation(ByVal StreamNumber As Long, ByVal StreamPosition As Object) Handles RecoContext.Adaptation
         ToolStripStatusLabel2.Text = "Operation complete...adaptation data added"
 
 

@@ -1,6 +1,6 @@
 ' Stand-in for SpeechLib, the speech API's shared recognizer, a Windows service that is not to be
 ' had here. DisplayUI writes one line to standard output in place of the recognizer's own dialog;
-' SetAdaptationData takes the text and raises Adaptation.
+' SetAdaptationData writes the text it takes to standard output and raises Adaptation.
 Namespace SpeechLib
 
     Public Class SpSharedRecognizer
@@ -15,6 +15,7 @@ Namespace SpeechLib
         Private _streamNumber As Long
 
         Public Sub SetAdaptationData(ByVal adaptationString As String)
+            Console.WriteLine("SetAdaptationData: " & adaptationString)
             _streamNumber += 1
             RaiseEvent Adaptation(_streamNumber, adaptationString.Length)
         End Sub
