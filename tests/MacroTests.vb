@@ -17,6 +17,14 @@ Public Class MacroTests
         Return OpenForm1()
     End Function
 
+    ' A program file for the Browse dialogs to pick.
+    Private Shared Function ProgramFile(ByVal name As String) As String
+        Dim program As String = Path.Combine(Documents, "Programs", name)
+        Directory.CreateDirectory(Path.GetDirectoryName(program))
+        File.WriteAllText(program, "")
+        Return program
+    End Function
+
     Private Shared Function MacroFile(ByVal phrase As String) As String
         Return Path.Combine(MacroFolder, phrase & ".WSRMac")
     End Function
@@ -87,9 +95,7 @@ Public Class MacroTests
 
     <Fact>
     Public Sub ATextMacroForAProgramFromTheListOrBrowseRunsOnlyInThatProgram()
-        Dim program As String = Path.Combine(Documents, "Programs", "Winword.exe")
-        Directory.CreateDirectory(Path.GetDirectoryName(program))
-        File.WriteAllText(program, "")
+        Dim program As String = ProgramFile("Winword.exe")
         Dim form As Form1 = OpenWithMacroFolder()
 
         form.cboContext_TextMacros.SelectedItem = "Notepad.exe"
@@ -234,9 +240,7 @@ Public Class MacroTests
 
     <Fact>
     Public Sub CommandMacroPhraseProgramAndContextCanComeFromBrowseAndClearFormAsks()
-        Dim program As String = Path.Combine(Documents, "Programs", "Outlook.exe")
-        Directory.CreateDirectory(Path.GetDirectoryName(program))
-        File.WriteAllText(program, "")
+        Dim program As String = ProgramFile("Outlook.exe")
         Dim form As Form1 = OpenWithMacroFolder()
 
         Click(form.cmdBrowseApplications, ChooseFile(program))
