@@ -112,13 +112,13 @@ Namespace System.Speech.Recognition
 
         Public Sub RecognizeAsync(ByVal mode As RecognizeMode)
             Dim operation As AsyncOperation = AsyncOperationManager.CreateOperation(Nothing)
+            Dim samples As Byte() = ToDecoderSamples()
             Dim info As New ProcessStartInfo("pocketsphinx_continuous", "-infile /dev/stdin -logfn /dev/null")
             info.UseShellExecute = False
             info.RedirectStandardInput = True
             info.RedirectStandardOutput = True
             _decoder = Process.Start(info)
             Dim decoder As Process = _decoder
-            Dim samples As Byte() = ToDecoderSamples()
             Dim feeder As New Thread(Sub()
                                          Try
                                              decoder.StandardInput.BaseStream.Write(samples, 0, samples.Length)
