@@ -24,7 +24,7 @@ Namespace Infralution.Licensing
         Inherits Form
 
         Private _message As New Label()
-        Private _result As EvaluationDialogResult = EvaluationDialogResult.Quit
+        Private _result As EvaluationDialogResult
 
         Public Property TrialDays As Integer
         Public Property ExtendedTrialDays As Integer

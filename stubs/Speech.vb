@@ -37,7 +37,6 @@ End Namespace
 Namespace System.Speech.Recognition
 
     Public Enum RecognizeMode
-        [Single]
         Multiple
     End Enum
 
@@ -133,7 +132,6 @@ Namespace System.Speech.Recognition
                                                If phrase.Trim() <> "" Then
                                                    Dim args As New SpeechRecognizedEventArgs(New RecognitionResult(phrase.Trim()))
                                                    operation.Post(Sub() RaiseEvent SpeechRecognized(Me, args), Nothing)
-                                                   If mode = RecognizeMode.Single Then RecognizeAsyncCancel()
                                                End If
                                                phrase = decoder.StandardOutput.ReadLine()
                                            Loop
