@@ -252,8 +252,8 @@ Partial Public Class Form1
         Dim intResult As Integer
 
         ' The spoken phrase doubles as the file name. For example, "open notepad" gives
-        ' g_strSpeechMacroPath & "open notepad.WSRMac".
-        strFilename = g_strSpeechMacroPath & p_Filename & ".WSRMac"
+        ' g_strSpeechMacroPath & "open notepad.WSRMac", and "either/or" gives "either_or.WSRMac".
+        strFilename = g_strSpeechMacroPath & GetMacroFileName(p_Filename) & ".WSRMac"
 
         fso = CreateObject("Scripting.FileSystemObject")
 
@@ -277,65 +277,69 @@ Partial Public Class Form1
 
         f1 = fso.OpenTextFile(strFilename, 2, True)
 
-        ' =====================================================================================
-        ' Create the file to be written to.
+        Try
 
-        f1.Write("<!-- Text macro created with WSRToolkit (Version: " & g_strProductVersion & ") " & Now & " -->" & vbCrLf)
-        f1.Write("<speechMacros>" & vbCrLf)
-        f1.Write("<command>" & vbCrLf)
+            ' =====================================================================================
+            ' Create the file to be written to.
 
-        ' =====================================================================================
-        ' If doing the system default application, then put anti program check in.  The anti 
-        ' program check ensures that the command doesn't perform an action when commands are being 
-        ' created or WSR Toolkit is in the foreground (no edit loops), as WSRToolkit will be
-        ' the 'global' application in this toolkit version.
+            f1.Write("<!-- Text macro created with WSRToolkit (Version: " & g_strProductVersion & ") " & Now & " -->" & vbCrLf)
+            f1.Write("<speechMacros>" & vbCrLf)
+            f1.Write("<command>" & vbCrLf)
 
-        If cboContext_TextMacros.Text <> DEFAULT_CONTEXT_NAME Then
+            ' =====================================================================================
+            ' If doing the system default application, then put anti program check in.  The anti 
+            ' program check ensures that the command doesn't perform an action when commands are being 
+            ' created or WSR Toolkit is in the foreground (no edit loops), as WSRToolkit will be
+            ' the 'global' application in this toolkit version.
 
-            ' if a macro is going to be written that affects a specific macro, write the macro so
-            ' that it only works if the application is in the foreground.
-            f1.Write("<appIsInForeground processName =" & Chr(34) & cboContext_TextMacros.Text & Chr(34) & "/>" & vbCrLf)
+            If cboContext_TextMacros.Text <> DEFAULT_CONTEXT_NAME Then
 
-        Else
+                ' if a macro is going to be written that affects a specific macro, write the macro so
+                ' that it only works if the application is in the foreground.
+                f1.Write("<appIsInForeground processName =" & Chr(34) & System.Security.SecurityElement.Escape(cboContext_TextMacros.Text) & Chr(34) & "/>" & vbCrLf)
 
-            ' Global macros get a "not" condition so they never fire while WSRToolkit.exe is in
-            ' the foreground. Without it, saying a phrase while building macros would trigger that
-            ' macro.
-            f1.Write("<condition operator=" & Chr(34) & "not" & Chr(34) & ">" & vbCrLf)
-            f1.Write("<appIsInForeground processName=" & Chr(34) & "WSRToolkit.exe" & Chr(34) & "/>" & vbCrLf)
-            f1.Write("</condition>" & vbCrLf)
-
-        End If
-
-        ' =====================================================================================
-
-        f1.Write("<listenFor>" & p_WhenISay & "</listenFor>" & vbCrLf)
-
-        For i = 0 To astrLines.Length - 1
-
-            ' Every line except the last is followed by {ENTER}, so the macro adds no newline
-            ' after the final line. For example, lines "a", "" and "b" write "a{ENTER}", "{ENTER}"
-            ' and then "b". An empty last element writes nothing.
-            If i < (astrLines.Length - 1) Then
-
-                ' if the line isnt blank, then write it out with a 'go to the next line', if the line is
-                ' blank, then just write a 'go to the next line' line out
-                If astrLines(i) = "" Then
-                    f1.Write("<sendKeys>{ENTER}</sendKeys>" & vbCrLf)
-                Else
-                    f1.Write("<sendKeys>" & astrLines(i) & "{ENTER}</sendKeys>" & vbCrLf)
-                End If
             Else
-                If astrLines(i) <> "" Then
-                    f1.Write("<sendKeys>" & astrLines(i) & "</sendKeys>" & vbCrLf)
-                End If
+
+                ' Global macros get a "not" condition so they never fire while WSRToolkit.exe is in
+                ' the foreground. Without it, saying a phrase while building macros would trigger that
+                ' macro.
+                f1.Write("<condition operator=" & Chr(34) & "not" & Chr(34) & ">" & vbCrLf)
+                f1.Write("<appIsInForeground processName=" & Chr(34) & "WSRToolkit.exe" & Chr(34) & "/>" & vbCrLf)
+                f1.Write("</condition>" & vbCrLf)
+
             End If
 
-        Next
+            ' =====================================================================================
 
-        f1.Write("</command>" & vbCrLf)
-        f1.Write("</speechMacros>")
-        f1.Close()
+            f1.Write("<listenFor>" & System.Security.SecurityElement.Escape(p_WhenISay) & "</listenFor>" & vbCrLf)
+
+            For i = 0 To astrLines.Length - 1
+
+                ' Every line except the last is followed by {ENTER}, so the macro adds no newline
+                ' after the final line. For example, lines "a", "" and "b" write "a{ENTER}", "{ENTER}"
+                ' and then "b". An empty last element writes nothing.
+                If i < (astrLines.Length - 1) Then
+
+                    ' if the line isnt blank, then write it out with a 'go to the next line', if the line is
+                    ' blank, then just write a 'go to the next line' line out
+                    If astrLines(i) = "" Then
+                        f1.Write("<sendKeys>{ENTER}</sendKeys>" & vbCrLf)
+                    Else
+                        f1.Write("<sendKeys>" & System.Security.SecurityElement.Escape(astrLines(i)) & "{ENTER}</sendKeys>" & vbCrLf)
+                    End If
+                Else
+                    If astrLines(i) <> "" Then
+                        f1.Write("<sendKeys>" & System.Security.SecurityElement.Escape(astrLines(i)) & "</sendKeys>" & vbCrLf)
+                    End If
+                End If
+
+            Next
+
+            f1.Write("</command>" & vbCrLf)
+            f1.Write("</speechMacros>")
+        Finally
+            f1.Close()
+        End Try
 
         Return True
 
@@ -350,7 +354,7 @@ Partial Public Class Form1
         ' Purpose of this function is to take the supplied information to it and to write the appropriate macro 
         ' to file in the Speech Macros directory to be read buy the MacroEngine class.
 
-        Dim strFilename As String = g_strSpeechMacroPath & txtWhenISay_CommandMacros.Text & ".WSRMac"
+        Dim strFilename As String = g_strSpeechMacroPath & GetMacroFileName(txtWhenISay_CommandMacros.Text) & ".WSRMac"
         Dim fso As Object
         Dim f1 As Object
         Dim i As Integer
@@ -378,72 +382,85 @@ Partial Public Class Form1
 
         f1 = fso.OpenTextFile(strFilename, 2, True)
 
-        ' =====================================================================================
-        ' Create the file to be written to.
+        Try
 
-        f1.Write("<!-- Command macro created with WSRToolkit (Version: " & g_strProductVersion & ") " & Now & " -->" & vbCrLf)
-        f1.Write("<speechMacros>" & vbCrLf)
-        f1.Write("<command>" & vbCrLf)
+            ' =====================================================================================
+            ' Create the file to be written to.
 
-        ' =====================================================================================
-        ' If doing the system default application, then put anti program check in.  The anti 
-        ' program check ensures that the command doesn't perform an action when commands are being 
-        ' created or WSR Toolkit is in the foreground (no edit loops), as WSRToolkit will be
-        ' the 'global' application in this toolkit version.
+            f1.Write("<!-- Command macro created with WSRToolkit (Version: " & g_strProductVersion & ") " & Now & " -->" & vbCrLf)
+            f1.Write("<speechMacros>" & vbCrLf)
+            f1.Write("<command>" & vbCrLf)
 
-        If cboContext_CommandMacros.Text <> DEFAULT_CONTEXT_NAME Then
+            ' =====================================================================================
+            ' If doing the system default application, then put anti program check in.  The anti 
+            ' program check ensures that the command doesn't perform an action when commands are being 
+            ' created or WSR Toolkit is in the foreground (no edit loops), as WSRToolkit will be
+            ' the 'global' application in this toolkit version.
 
-            ' if a macro is going to be written that affects a specific macro, write the macro so
-            ' that it only works if the application is in the foreground.
-            f1.Write("<appIsInForeground processName =" & Chr(34) & cboContext_CommandMacros.Text & Chr(34) & "/>" & vbCrLf)
+            If cboContext_CommandMacros.Text <> DEFAULT_CONTEXT_NAME Then
 
-        Else
-
-            f1.Write("<condition operator=" & Chr(34) & "not" & Chr(34) & ">" & vbCrLf)
-            f1.Write("<appIsInForeground processName=" & Chr(34) & "WSRToolkit.exe" & Chr(34) & "/>" & vbCrLf)
-            f1.Write("</condition>" & vbCrLf)
-
-        End If
-
-        ' =====================================================================================
-
-        f1.Write("<listenFor>" & txtWhenISay_CommandMacros.Text & "</listenFor>" & vbCrLf)
-
-        For i = 0 To lstCommandViewer.Items.Count - 1
-
-            ' Checks run in order: RUN first, then WAIT, and anything else is sent as keystrokes.
-            ' InStr matches the prefix anywhere in the item, and only its first occurrence is
-            ' removed. For example, "RUN notepad.exe" gives command "notepad.exe".
-            If InStr(CStr(lstCommandViewer.Items(i)), "RUN ") <> 0 Then
-
-                strText = Replace(CStr(lstCommandViewer.Items(i)), "RUN ", "", 1, 1)
-
-                ' The params attribute is always written empty.
-                f1.Write("<run command=" & Chr(34) & strText & Chr(34) & " params=" & Chr(34) & Chr(34) & "/>" & vbCrLf)
-
-            ElseIf InStr(CStr(lstCommandViewer.Items(i)), "WAIT ") <> 0 Then
-
-                ' "WAIT 2" gives seconds="2". The remaining text is written exactly as it appears
-                ' in the list.
-                strWaitSeconds = Replace(CStr(lstCommandViewer.Items(i)), "WAIT ", "", 1, 1)
-
-                f1.Write("<waitFor seconds=" & Chr(34) & strWaitSeconds & Chr(34) & " />" & vbCrLf)
+                ' if a macro is going to be written that affects a specific macro, write the macro so
+                ' that it only works if the application is in the foreground.
+                f1.Write("<appIsInForeground processName =" & Chr(34) & System.Security.SecurityElement.Escape(cboContext_CommandMacros.Text) & Chr(34) & "/>" & vbCrLf)
 
             Else
 
-                ' The list item text becomes the keystroke string unchanged.
-                f1.Write("<sendKeys>" & lstCommandViewer.Items(i) & "</sendKeys>" & vbCrLf)
+                f1.Write("<condition operator=" & Chr(34) & "not" & Chr(34) & ">" & vbCrLf)
+                f1.Write("<appIsInForeground processName=" & Chr(34) & "WSRToolkit.exe" & Chr(34) & "/>" & vbCrLf)
+                f1.Write("</condition>" & vbCrLf)
 
             End If
 
-        Next
+            ' =====================================================================================
 
-        f1.Write("</command>" & vbCrLf)
-        f1.Write("</speechMacros>")
-        f1.Close()
+            f1.Write("<listenFor>" & System.Security.SecurityElement.Escape(txtWhenISay_CommandMacros.Text) & "</listenFor>" & vbCrLf)
+
+            For i = 0 To lstCommandViewer.Items.Count - 1
+
+                ' Checks run in order: RUN first, then WAIT, and anything else is sent as keystrokes.
+                ' InStr matches the prefix anywhere in the item, and only its first occurrence is
+                ' removed. For example, "RUN notepad.exe" gives command "notepad.exe".
+                If InStr(CStr(lstCommandViewer.Items(i)), "RUN ") <> 0 Then
+
+                    strText = Replace(CStr(lstCommandViewer.Items(i)), "RUN ", "", 1, 1)
+
+                    ' The params attribute is always written empty.
+                    f1.Write("<run command=" & Chr(34) & System.Security.SecurityElement.Escape(strText) & Chr(34) & " params=" & Chr(34) & Chr(34) & "/>" & vbCrLf)
+
+                ElseIf InStr(CStr(lstCommandViewer.Items(i)), "WAIT ") <> 0 Then
+
+                    ' "WAIT 2" gives seconds="2". The remaining text is written as it appears in the
+                    ' list, with the characters that XML reserves escaped.
+                    strWaitSeconds = Replace(CStr(lstCommandViewer.Items(i)), "WAIT ", "", 1, 1)
+
+                    f1.Write("<waitFor seconds=" & Chr(34) & System.Security.SecurityElement.Escape(strWaitSeconds) & Chr(34) & " />" & vbCrLf)
+
+                Else
+
+                    ' The list item text becomes the keystroke string, with the characters that XML
+                    ' reserves escaped, so "Q&A" is written as "Q&amp;A".
+                    f1.Write("<sendKeys>" & System.Security.SecurityElement.Escape(CStr(lstCommandViewer.Items(i))) & "</sendKeys>" & vbCrLf)
+
+                End If
+
+            Next
+
+            f1.Write("</command>" & vbCrLf)
+            f1.Write("</speechMacros>")
+        Finally
+            f1.Close()
+        End Try
 
         Return True
 
+    End Function
+
+    ''' <summary>
+    ''' Puts "_" in place of each character that a file name can't hold, the backslash included, so
+    ''' that every macro is saved in the macro folder itself.
+    ''' </summary>
+    Private Function GetMacroFileName(ByVal p_Phrase As String) As String
+        Return String.Join("_", p_Phrase.Split(Path.GetInvalidFileNameChars().Concat("\").ToArray()))
     End Function
 
 #End Region

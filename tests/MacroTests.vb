@@ -90,6 +90,12 @@ Public Class MacroTests
         Assert.Equal("", form.txtWhenISay.Text)
         Assert.Equal("", form.txtInsertThisText.Text)
         Assert.Equal(GLOBAL_CONTEXT, form.cboContext_TextMacros.Text)
+
+        ' Characters that XML or a file name reserve: the text is escaped, the file name takes "_".
+        SaveTextMacro(form, "fish & chips/peas\beans", "1 < 2 > ""0""", Press("OK"))
+        Dim saved As String = MacroFile("fish & chips_peas_beans")
+        Assert.Equal(Expected(GlobalCondition, "fish &amp; chips/peas\beans", "<sendKeys>1 &lt; 2 &gt; &quot;0&quot;</sendKeys>"), MacroBody(saved, "Text"))
+        Assert.Equal("fish & chips/peas\beans", XDocument.Load(saved).Root.Element("command").Element("listenFor").Value)
         form.Close()
     End Sub
 
@@ -192,6 +198,15 @@ Public Class MacroTests
         Assert.Empty(form.lstCommandViewer.Items)
         Assert.Equal("", form.txtWhenISay_CommandMacros.Text)
         Assert.Equal(GLOBAL_CONTEXT, form.cboContext_CommandMacros.Text)
+
+        ' Characters that XML or a file name reserve: the text is escaped, the file name takes "_".
+        form.txtWhenISay_CommandMacros.Text = "say <hi>/bye"
+        AddKeypress(form, False, False, False, Nothing, "Q&A", "Q&A")
+        form.txtRunApplication.Text = "/opt/R&D/""tool"""
+        Click(form.cmdAddApplication)
+        Click(form.cmdCreateMacro, Press("OK"))
+        Assert.Equal(Expected(GlobalCondition, "say &lt;hi&gt;/bye", "<sendKeys>Q&amp;A</sendKeys>", "<run command=""/opt/R&amp;D/&quot;tool&quot;"" params=""""/>"),
+                     MacroBody(MacroFile("say <hi>_bye"), "Command"))
         form.Close()
     End Sub
 
