@@ -42,6 +42,7 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgBox("There was an error creating the Speech Macros directory..." + vbCrLf + ex.Message + vbCrLf + vbCrLf + "...Program terminating", MsgBoxStyle.Critical, _
                    "File Creation Error")
+            Application.Exit()
 
         End Try
 
@@ -475,6 +476,11 @@ Partial Public Class Form1
         Dim fso As Object = CreateObject("Scripting.FileSystemObject")
         Dim f1 As Object
         Dim strLine As String
+
+        ' Without the file, the combo box keeps the keys that the designer gave it.
+        If Not fso.FileExists(strFilename) Then
+            Exit Sub
+        End If
 
         ' Mode 1 opens the file for reading. Each line, including blank ones, becomes one combo
         ' box item in file order.

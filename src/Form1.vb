@@ -14,7 +14,7 @@ Partial Public Class Form1
     ''' probing. SetLastError lets Marshal.GetLastWin32Error read the error code after the call.
     ''' </summary>
     <DllImport("user32", CharSet:=CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)> _
-    Public Shared Function GetDesktopWindow() As Long
+    Public Shared Function GetDesktopWindow() As IntPtr
     End Function
 
     ' Macro Variables
