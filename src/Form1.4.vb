@@ -570,8 +570,12 @@ ERROR_HANDLER:
         ' that the branches below use.
         GetWaveHeaderInfo(txtFilename.Text)
 
+        ' The engine of the previous transcription, which has finished, is released first.
+        If sr IsNot Nothing Then sr.Dispose()
+
         If g_strFileType = BWF_TYPE Then
 
+            Dim fs As FileStream = Nothing
             Try
 
                 sr = New SpeechRecognitionEngine
@@ -580,8 +584,10 @@ ERROR_HANDLER:
                 sr.LoadGrammar(New DictationGrammar)
 
                 ' For BWF files the stream is given an explicit format built from the header
-                ' values instead of being opened as a wave file.
-                Dim fs As New FileStream(txtFilename.Text, FileMode.Open, FileAccess.Read, FileShare.Read)
+                ' values instead of being opened as a wave file. The engine reads it until the
+                ' recognition is complete, and it is closed then.
+                fs = New FileStream(txtFilename.Text, FileMode.Open, FileAccess.Read, FileShare.Read)
+                AddHandler sr.RecognizeCompleted, Sub() fs.Close()
                 Dim formatInfo As Speech.AudioFormat.SpeechAudioFormatInfo
                 formatInfo = New Speech.AudioFormat.SpeechAudioFormatInfo(g_lngSamplingRate, CType(g_intBitsPerSample, System.Speech.AudioFormat.AudioBitsPerSample), CType(g_intNumberOfChannels, System.Speech.AudioFormat.AudioChannel))
 
@@ -591,6 +597,7 @@ ERROR_HANDLER:
                 sr.RecognizeAsync(RecognizeMode.Multiple)
 
             Catch ex As Exception
+                If fs IsNot Nothing Then fs.Close()
                 ToolStripStatusLabel1.Text = "Transcription Error"
                 MsgBox("There was an error trying to transcribe this (BWF TYPE) file..." & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & "...transcription terminating", MsgBoxStyle.Critical, "Transcription Error")
                 cmdBeginTranscription.Enabled = True

@@ -67,14 +67,18 @@ Partial Public Class Form1
         Dim objWordfile As Object
 
         ToolStripStatusLabel2.Text = "Loading words from Word document..."
-        ' Word runs hidden and is quit after the whole document's text is selected and read.
+        ' Word runs hidden and is quit after the whole document's text is selected and read, or
+        ' after the document fails to open.
         objWordfile = CreateObject("Word.Application", "")
         objWordfile.Visible = False
-        objWordfile.Documents.Open(FileName:=p_Filename)
-        objWordfile.Selection.WholeStory()
-        Dim tmpWord As String = objWordfile.Selection.Range.Text
-
-        objWordfile.Quit()
+        Dim tmpWord As String
+        Try
+            objWordfile.Documents.Open(FileName:=p_Filename)
+            objWordfile.Selection.WholeStory()
+            tmpWord = objWordfile.Selection.Range.Text
+        Finally
+            objWordfile.Quit()
+        End Try
         objWordfile = Nothing
 
 

@@ -74,6 +74,7 @@ Namespace System.Speech.Recognition
     End Class
 
     Public Class SpeechRecognitionEngine
+        Implements IDisposable
 
         Public Event SpeechRecognized As EventHandler(Of SpeechRecognizedEventArgs)
         Public Event RecognizeCompleted As EventHandler
@@ -148,6 +149,11 @@ Namespace System.Speech.Recognition
             Catch ex As InvalidOperationException
                 ' The decoder has already ended.
             End Try
+        End Sub
+
+        ' Releases the decoder process of the last recognition.
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If _decoder IsNot Nothing Then _decoder.Dispose()
         End Sub
 
         ' Mixes the channels down and resamples to 16 kHz by linear interpolation.
