@@ -101,8 +101,7 @@ Partial Public Class Form1
             Return ""
         End If
 
-        ' Mode 1 opens the file for reading.
-        Dim objReader = fsT.OpenTextFile(p_Filename, 1)
+        Dim objReader = fsT.OpenTextFile(p_Filename, ForReading)
 
         Dim strLine As String
         Dim strTotal As String

@@ -266,8 +266,8 @@ Partial Public Class Form1
             intResult = MsgBox("The specified filename: " & vbCrLf & vbCrLf & strFilename & vbCrLf & vbCrLf & "already exists..." & vbCrLf _
                             & vbCrLf & "Are you sure you wish to overwrite it?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "File Exists!")
 
-            ' Only a No answer stops the save. The file is then opened for writing (mode 2) with
-            ' create set, so any existing contents are replaced.
+            ' Only a No answer stops the save. The file is then opened for writing with create
+            ' set, so any existing contents are replaced.
             If intResult = MsgBoxResult.No Then
                 Return False
             End If
@@ -276,7 +276,7 @@ Partial Public Class Form1
 
         ' =====================================================================================
 
-        f1 = fso.OpenTextFile(strFilename, 2, True)
+        f1 = fso.OpenTextFile(strFilename, ForWriting, True)
 
         Try
 
@@ -381,7 +381,7 @@ Partial Public Class Form1
 
         ' =====================================================================================
 
-        f1 = fso.OpenTextFile(strFilename, 2, True)
+        f1 = fso.OpenTextFile(strFilename, ForWriting, True)
 
         Try
 
@@ -482,9 +482,8 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        ' Mode 1 opens the file for reading. Each line, including blank ones, becomes one combo
-        ' box item in file order.
-        f1 = fso.OpenTextFile(strFilename, 1)
+        ' Each line, including blank ones, becomes one combo box item in file order.
+        f1 = fso.OpenTextFile(strFilename, ForReading)
 
         Do Until f1.AtEndOfStream
             strLine = f1.ReadLine

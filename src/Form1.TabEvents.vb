@@ -295,8 +295,7 @@ Partial Public Class Form1
             MsgBox("The specified filename: " & vbCrLf & p_Filename & vbCrLf & "can't be found..." & vbCrLf & vbCrLf & "Please try again...", MsgBoxStyle.Critical, "File Not Found")
             Exit Sub
         Else
-            ' Mode 1 of FileSystemObject.OpenTextFile opens the file for reading only.
-            objFile = objFso.OpenTextFile(p_Filename, 1)
+            objFile = objFso.OpenTextFile(p_Filename, ForReading)
         End If
 
         Do While Not objFile.AtEndOfStream
@@ -336,9 +335,8 @@ Partial Public Class Form1
         objShell = CreateObject("WScript.Shell")
         objFso = CreateObject("Scripting.FileSystemObject")
 
-        ' Mode 2 opens the file for writing and replaces its contents. True creates the file if it
-        ' does not exist.
-        objFile = objFso.OpenTextFile(p_Filename, 2, True)
+        ' ForWriting replaces the file's contents. True creates the file if it does not exist.
+        objFile = objFso.OpenTextFile(p_Filename, ForWriting, True)
         objFile.Write(txtMacroText.Text)
         objFile.Close()
 
@@ -644,19 +642,18 @@ ERROR_HANDLER:
 
     Public Sub sr_SpeechRecognized(ByVal sender As Object, ByVal e As System.Speech.Recognition.SpeechRecognizedEventArgs)
 
-        ' In System.Speech DisplayAttributes, 16 is ConsumeLeadingSpaces, so trailing whitespace
-        ' already in the box is removed before this phrase is added.
-        If (e.Result.Words.First.DisplayAttributes And 16) = 16 Then
+        ' With ConsumeLeadingSpaces, trailing whitespace already in the box is removed before this
+        ' phrase is added.
+        If (e.Result.Words.First.DisplayAttributes And DisplayAttributes.ConsumeLeadingSpaces) = DisplayAttributes.ConsumeLeadingSpaces Then
             txtTranscription.Text = txtTranscription.Text.TrimEnd()
         End If
 
         txtTranscription.Text &= e.Result.Text
-        ' 4 is OneTrailingSpace and 8 is TwoTrailingSpaces, taken from the last word of the
-        ' phrase.
-        If (e.Result.Words.Last.DisplayAttributes And 4) = 4 Then
+        ' The trailing spaces are taken from the last word of the phrase.
+        If (e.Result.Words.Last.DisplayAttributes And DisplayAttributes.OneTrailingSpace) = DisplayAttributes.OneTrailingSpace Then
             txtTranscription.Text &= " "
         End If
-        If (e.Result.Words.Last.DisplayAttributes And 8) = 8 Then
+        If (e.Result.Words.Last.DisplayAttributes And DisplayAttributes.TwoTrailingSpaces) = DisplayAttributes.TwoTrailingSpaces Then
             txtTranscription.Text &= "  "
         End If
 
