@@ -64,25 +64,25 @@ Partial Public Class Form1
 
     Private Function GetTextFromWordFile(ByVal p_Filename As String) As String
 
-        Dim objWordfile As Object
+        Dim objWord As Object
 
         ToolStripStatusLabel2.Text = "Loading words from Word document..."
         ' Word runs hidden and is quit after the whole document's text is selected and read, or
         ' after the document fails to open.
-        objWordfile = CreateObject("Word.Application", "")
-        objWordfile.Visible = False
-        Dim tmpWord As String
+        objWord = CreateObject("Word.Application", "")
+        objWord.Visible = False
+        Dim strText As String
         Try
-            objWordfile.Documents.Open(FileName:=p_Filename)
-            objWordfile.Selection.WholeStory()
-            tmpWord = objWordfile.Selection.Range.Text
+            objWord.Documents.Open(FileName:=p_Filename)
+            objWord.Selection.WholeStory()
+            strText = objWord.Selection.Range.Text
         Finally
-            objWordfile.Quit()
+            objWord.Quit()
         End Try
-        objWordfile = Nothing
+        objWord = Nothing
 
 
-        Return tmpWord
+        Return strText
 
     End Function
 
@@ -93,15 +93,15 @@ Partial Public Class Form1
 
         Dim WshShell = CreateObject("WScript.Shell")
 
-        Dim fsT = CreateObject("Scripting.FileSystemObject")
+        Dim objFso = CreateObject("Scripting.FileSystemObject")
 
         ' A missing file shows a message and returns "".
-        If Not fsT.FileExists(p_Filename) Then
+        If Not objFso.FileExists(p_Filename) Then
             MsgBox(("The specified filename: " + ( vbCrLf + ( p_Filename + ( vbCrLf + "can't be found..." + (vbCrLf + (vbCrLf + "Please try again...")))))), MsgBoxStyle.Critical, "File Not Found")
             Return ""
         End If
 
-        Dim objReader = fsT.OpenTextFile(p_Filename, ForReading)
+        Dim objReader = objFso.OpenTextFile(p_Filename, ForReading)
 
         Dim strLine As String
         Dim strTotal As String
@@ -148,9 +148,9 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub GetWaveHeaderInfo(ByVal p_Filename As String)
 
-        Dim Riff(3) As Byte
-        Dim FileSize(3) As Byte
-        Dim FmtSize(1) As Byte
+        Dim ChunkId(3) As Byte
+        Dim ChunkSize(3) As Byte
+        Dim AudioFormat(1) As Byte
         Dim NumChannels(1) As Byte
         Dim SampleRate(3) As Byte
         Dim ByteRate(3) As Byte
@@ -162,39 +162,39 @@ Partial Public Class Form1
             Dim fifFile As New System.IO.FileInfo(p_Filename)
             Dim filFile As System.IO.FileStream = fifFile.OpenRead
             Dim intBextSize As Integer
-            Dim lngFmt_Point As Integer
-            Dim intFmtSize As Integer
-            Dim intByteRate As Long
+            Dim intFmtPoint As Integer
+            Dim intAudioFormat As Integer
+            Dim lngByteRate As Long
             Dim intBlockAlign As Integer
 
             ' Offset 12 is just past the 12-byte RIFF/WAVE header, where the first chunk id
             ' starts.
             filFile.Position = 12
-            filFile.Read(Riff, 0, 4)
-            g_strFileType = Chr(Riff(0)) & Chr(Riff(1)) & Chr(Riff(2)) & Chr(Riff(3))
+            filFile.Read(ChunkId, 0, 4)
+            g_strFileType = Chr(ChunkId(0)) & Chr(ChunkId(1)) & Chr(ChunkId(2)) & Chr(ChunkId(3))
 
             filFile.Position = 16
-            filFile.Read(FileSize, 0, 4)
-            intBextSize = BitConverter.ToInt16(FileSize, 0)
+            filFile.Read(ChunkSize, 0, 4)
+            intBextSize = BitConverter.ToInt16(ChunkSize, 0)
 
             If (g_strFileType = BWF_TYPE) Then
                 ' After reading the size, Position is 20. Skipping the bext data (size + 20) and
                 ' the fmt chunk's id and size (8) lands on the fmt data, e.g. 602 + 20 + 8 = 630.
-                lngFmt_Point = intBextSize + filFile.Position + 8
+                intFmtPoint = intBextSize + filFile.Position + 8
             ElseIf (g_strFileType = WAV_TYPE) Then
                 ' For a plain wave file the fmt chunk is first, so its data starts right after its
                 ' size field at offset 20.
-                lngFmt_Point = filFile.Position
+                intFmtPoint = filFile.Position
             Else
                 filFile.Close()
                 Exit Sub
             End If
 
-            ' These reads are sequential and must stay in fmt field order: two bytes, channels,
+            ' These reads are sequential and must stay in fmt field order: audio format, channels,
             ' sample rate, byte rate, block align, bits per sample.
-            filFile.Position = lngFmt_Point
-            filFile.Read(FmtSize, 0, 2)
-            intFmtSize = BitConverter.ToInt16(FmtSize, 0)
+            filFile.Position = intFmtPoint
+            filFile.Read(AudioFormat, 0, 2)
+            intAudioFormat = BitConverter.ToInt16(AudioFormat, 0)
 
             filFile.Read(NumChannels, 0, 2)
             g_intNumberOfChannels = BitConverter.ToInt16(NumChannels, 0)
@@ -203,7 +203,7 @@ Partial Public Class Form1
             g_lngSamplingRate = BitConverter.ToInt32(SampleRate, 0)
 
             filFile.Read(ByteRate, 0, 4)
-            intByteRate = BitConverter.ToInt32(ByteRate, 0)
+            lngByteRate = BitConverter.ToInt32(ByteRate, 0)
 
             filFile.Read(BlockAlign, 0, 2)
             intBlockAlign = BitConverter.ToInt16(BlockAlign, 0)

@@ -124,10 +124,10 @@ Partial Public Class Form1
         ' Open Dialog Box Code
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.InitialDirectory = g_strProgramFilesDirectory
-        Dim strResult As Integer
-        strResult = OpenFileDialog1.ShowDialog()
+        Dim intResult As Integer
+        intResult = OpenFileDialog1.ShowDialog()
 
-        If strResult <> DialogResult.OK Then
+        If intResult <> DialogResult.OK Then
 
             Exit Sub
 

@@ -370,16 +370,16 @@ Partial Public Class Form1
 
     Private Sub cmdBrowseApplications_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseApplications.Click
 
-        Dim intWhat As Integer
+        Dim intResult As Integer
 
         OpenFileDialog2.FileName = ""
         OpenFileDialog2.InitialDirectory = "C:\Program Files"
         OpenFileDialog2.Filter = "bat files (*.bat)|*.bat|exe files (*.exe)|*.exe|All files (*.*)|*.*"
         ' FilterIndex is 1-based, so 2 makes "exe files" the default filter.
         OpenFileDialog2.FilterIndex = 2
-        intWhat = OpenFileDialog2.ShowDialog()
+        intResult = OpenFileDialog2.ShowDialog()
 
-        If intWhat = DialogResult.OK Then txtRunApplication.Text = OpenFileDialog2.FileName
+        If intResult = DialogResult.OK Then txtRunApplication.Text = OpenFileDialog2.FileName
 
     End Sub
 
@@ -457,8 +457,8 @@ Partial Public Class Form1
             Dim oneSharedRecognizer As New SpeechLib.SpSharedRecognizer
             ' The text is passed as extra data to the recognizer's built-in "UserTraining" dialog.
             oneSharedRecognizer.DisplayUI(GetDesktopWindow(), "Custom Training Text", "UserTraining", p_TrainingText)
-        Catch venom As Exception
-            MsgBox("There was an error with Train From Text" & vbCrLf & venom.Message & vbCrLf & vbCrLf & "...Program terminating", MsgBoxStyle.Critical, "Train From Text Error")
+        Catch ex As Exception
+            MsgBox("There was an error with Train From Text" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "...Program terminating", MsgBoxStyle.Critical, "Train From Text Error")
         End Try
     End Sub
 
@@ -659,7 +659,7 @@ ERROR_HANDLER:
 
     End Sub
 
-    Public Sub sr_RecognizeCompleted(ByVal sender As Object, ByVal RecognizeCompletedEventArgs As Object)
+    Public Sub sr_RecognizeCompleted(ByVal sender As Object, ByVal e As Object)
         ' The transcript is left selected so it can be copied at once.
         txtTranscription.SelectAll()
         ToolStripStatusLabel1.Text = "Transcription Complete..."
