@@ -91,13 +91,11 @@ Partial Public Class Form1
        
         ToolStripStatusLabel2.Text = "Loading words from Text file..."
 
-        Dim WshShell = CreateObject("WScript.Shell")
-
         Dim objFso = CreateObject("Scripting.FileSystemObject")
 
         ' A missing file shows a message and returns "".
         If Not objFso.FileExists(p_Filename) Then
-            MsgBox(("The specified filename: " + ( vbCrLf + ( p_Filename + ( vbCrLf + "can't be found..." + (vbCrLf + (vbCrLf + "Please try again...")))))), MsgBoxStyle.Critical, "File Not Found")
+            MsgBox("The specified filename: " & vbCrLf & p_Filename & vbCrLf & "can't be found..." & vbCrLf & vbCrLf & "Please try again...", MsgBoxStyle.Critical, "File Not Found")
             Return ""
         End If
 

@@ -82,7 +82,7 @@ Partial Public Class Form1
 
 #End Region
 
-#Region " Missing Functions "
+#Region " WSR Macros Startup "
 
     Private Sub LoadWSRMacros()
 

@@ -283,12 +283,10 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub LoadMacroTextbox(ByVal p_Filename As String)
 
-        Dim objShell As Object
         Dim objFso As Object
         Dim objFile As Object
         Dim strCurrLine As String
 
-        objShell = CreateObject("WScript.Shell")
         objFso = CreateObject("Scripting.FileSystemObject")
 
         If Not objFso.FileExists(p_Filename) Then
@@ -328,11 +326,9 @@ Partial Public Class Form1
 
     Private Sub SaveMacroTextbox(ByVal p_Filename As String)
 
-        Dim objShell As Object
         Dim objFso As Object
         Dim objFile As Object
 
-        objShell = CreateObject("WScript.Shell")
         objFso = CreateObject("Scripting.FileSystemObject")
 
         ' ForWriting replaces the file's contents. True creates the file if it does not exist.
@@ -397,7 +393,7 @@ Partial Public Class Form1
     Private Sub cmdInsertDelay_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdInsertDelay.Click
 
         ' A zero delay adds nothing. After a delay is added the control resets to 0.
-        If CType(NumericUpDown1.Value, Double) = 0.0 Then
+        If NumericUpDown1.Value = 0 Then
             Exit Sub
         End If
 
